@@ -118,7 +118,7 @@ Public Class Collection_UserCashCloseShift
 
 
     Protected Sub grdList_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles grdList.RowDataBound
-
+        If e.Row.RowType = System.Web.UI.WebControls.DataControlRowType.Pager Then Exit Sub
         If e.Row.Cells(6).Text = "Open" Then
             e.Row.Cells(6).Text = "<span class='Openspan'>Open</span>"
         ElseIf e.Row.Cells(6).Text = "Close" Then
