@@ -37,6 +37,8 @@ Public Class Collection_UserCashCloseShift
                     End If
                 End If
             End If
+        ElseIf Session("UserName") <> "NORTENIX" Then
+            hidUserName.Value = Session("UserCode")
         End If
     End Sub
 
@@ -87,6 +89,7 @@ Public Class Collection_UserCashCloseShift
             End If
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Error','Failed to Load.');")
         End Try
     End Sub
     Private Sub RunScript(ByVal Script As String, Optional ByVal addScriptTag As Boolean = False)

@@ -44,7 +44,7 @@ Public Class PageTests
         Dim otherTab As New Site
         otherTab.Open("/Login.aspx?UserName=BEN&UserCode=T2&HoCode=H7")
         Dim shown As String = Site.Attribute(site.Input("txtFDate"), "value")
-        site.PostBack("btnProcess", "Open")
+        site.PostBack("btnProcess", "Open", "hidUserName", "T9")
         Assert.Equal("Shift Opened.", site.Message())
         Assert.Equal("H7 O " & shown, Site.Sql("SELECT mh_code || ' ' || ucc_status || ' ' || to_char(ucd_stdate, 'DD/MM/YYYY HH:MI:SS AM') FROM user_cash_close_shift WHERE us_code = @p0", "T2"))
 
@@ -76,7 +76,7 @@ Public Class PageTests
         Site.Sql("INSERT INTO bills (mh_code, us_code, bill_date, bill_amount) VALUES ('H1', @p0, localtimestamp - interval '3 days' + interval '1 hour', 100)," &
                  " ('H1', @p0, localtimestamp - interval '3 days' + interval '7 hours', 50.25), ('H1', @p0, localtimestamp - interval '2 days', 999)," &
                  " ('H1', @p0, localtimestamp - interval '30 minutes', 20), ('H1', 'T5', localtimestamp - interval '30 minutes', 7)", "T4")
-        site.PostBack("__EVENTTARGET", "btnSearch")
+        site.PostBack("__EVENTTARGET", "btnSearch", "hidUserName", "T5")
         Dim rows As List(Of String()) = site.Rows()
         Assert.Equal(2, rows.Count)
         Assert.Equal({"1", "&nbsp;", "&nbsp;", "20.00", "&nbsp;", "<span class='Openspan'>Open</span>"}, rows(0).Where(Function(c, i) i <> 1))
