@@ -7,7 +7,6 @@ Public Class Collection_UserCashCloseShift
     Implements System.Web.SessionState.IRequiresSessionState
     Dim _genFun As New GenFunction
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim _genFun As New GenFunction
         Dim objColl As New CollectionBLL
         _genFun.CheckSession()
         If Not IsPostBack Then
@@ -19,7 +18,7 @@ Public Class Collection_UserCashCloseShift
             Else
                 txtUserName.Disabled = True
             End If
-            Dim dt_Table As New DataTable
+            Dim dt_Table As DataTable
             lblMSg.Visible = False
             dt_Table = objColl.Get_UserCashCloseShift(hidUserName.Value)
             If dt_Table IsNot Nothing AndAlso dt_Table.Rows.Count > 0 AndAlso dt_Table.Select("ucc_status='O'").Length > 0 Then
