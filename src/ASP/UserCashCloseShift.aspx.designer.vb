@@ -115,9 +115,8 @@ Public Class collection_usercashcloseshift_aspx
         Dim head As New HtmlHead("head")
         Head1 = head
         head.ID = "Head1"
-        Dim titleControl As HtmlTitle = __BuildControlTitle()
         Dim parser As IParserAccessor = head
-        parser.AddParsedSubObject(titleControl)
+        parser.AddParsedSubObject(__BuildControlTitle())
         parser.AddParsedSubObject(__BuildControlFaviconLink())
         parser.AddParsedSubObject(__BuildControlEmrStyleLink())
         parser.AddParsedSubObject(__BuildControlNsStyleLink())
